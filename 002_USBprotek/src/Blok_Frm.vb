@@ -116,7 +116,7 @@ Public Class Blok_Frm
 
                     'Copy extarct and open vers
                     Dim NameLenthAutoruninf As String = SaveUsbKeyNew.FileName
-                    DirectoryNam = DirectoryNam & NameLenthAutoruninf.Substring(0, 3)
+                    DirectoryNam = DirectoryNam & IO.Path.GetDirectoryName(NameLenthAutoruninf) & "\"
 
                     '---------------copie en cache des fichiers autorun.inf et ico ---------------
                     Try

@@ -251,7 +251,7 @@ Public Class Main_Frm
                     SetAttr(nomComplet, vbHidden + vbSystem)
 
                     Dim FonctLabyDir As String = .FileName
-                    DirectoryNam = FonctLabyDir.Substring(0, 3)
+                    DirectoryNam = IO.Path.GetDirectoryName(FonctLabyDir) & "\"
                     Try
                         If IO.File.Exists(DirectoryNam & "autorun.inf") = False Then
                             IO.File.Copy(Application.StartupPath & "\autorun.inf", DirectoryNam & "autorun.inf")
