@@ -1,21 +1,45 @@
 Imports Xunit
 Imports Monitor = USBprotek.My.MyProject
 
-' 002_USBprotek : le moniteur (Main_Frm, instance par défaut) et sa fenêtre de blocage, sur le fil d'interface.
-Public Class MonitorTests
+' 002_USBprotek : le moniteur (Main_Frm, instance par défaut) démarré sans sa clé, la fenêtre de blocage ouverte.
+Public MustInherit Class LockedDesktop
     Implements IDisposable
-    Private ReadOnly Stick As New Stick()
-    Private ReadOnly Key As String = "cle" & Guid.NewGuid().ToString("N").Substring(0, 6)
+    Protected ReadOnly Stick As New Stick()
+    Protected ReadOnly Key As String = "cle" & Guid.NewGuid().ToString("N").Substring(0, 6)
 
-    Public Sub New()
+    Protected Sub New(mail As String)
         Stick.SetKey(Key)
+        Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\USBprotek", "usbMailto", mail)
         Ui.Run(Sub() Monitor.Forms.Main_Frm.Show())
         Assert.True(Ui.WaitFor(Function() Locked()))
     End Sub
 
-    Private Shared Function Locked() As Boolean
+    Protected Shared Function Locked() As Boolean
         Return Monitor.Forms.Main_Frm.valFenOpen = 1 AndAlso Application.OpenForms.OfType(Of USBprotek.Blok_Frm)().Any(Function(f) f.Visible)
     End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui.Run(Sub()
+                   Monitor.Forms.Main_Frm.Timo.Enabled = False
+                   If Locked() Then
+                       Monitor.Forms.Blok_Frm.ctrlEND = 1
+                       Monitor.Forms.Blok_Frm.Close()
+                   End If
+                   Monitor.Forms.Main_Frm.Close()
+               End Sub)
+        For Each p In Process.GetProcessesByName("explorer")
+            p.Kill()
+        Next
+        Stick.Dispose()
+    End Sub
+End Class
+
+Public Class MonitorTests
+    Inherits LockedDesktop
+
+    Public Sub New()
+        MyBase.New("")
+    End Sub
 
     Private Shared Function Shells() As Integer
         Return Process.GetProcessesByName("explorer").Length
@@ -54,24 +78,40 @@ Public Class MonitorTests
 
     <Fact>
     Public Sub Mail_button_without_address_only_tells_so()
-        Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\USBprotek", "usbMailto", "")
         Ui.Run(Sub() Monitor.Forms.Blok_Frm.sendPWDmailto.PerformClick())
         Assert.StartsWith("Désolé il semblerait qu'aucun mail", Ui.LastMessage())
         Assert.True(Ui.Read(Function() Locked()))
     End Sub
+End Class
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Ui.Run(Sub()
-                   Monitor.Forms.Main_Frm.Timo.Enabled = False
-                   If Locked() Then
-                       Monitor.Forms.Blok_Frm.ctrlEND = 1
-                       Monitor.Forms.Blok_Frm.Close()
-                   End If
-                   Monitor.Forms.Main_Frm.Close()
-               End Sub)
-        For Each p In Process.GetProcessesByName("explorer")
-            p.Kill()
-        Next
-        Stick.Dispose()
+' Les mails de clé : la fenêtre de blocage envoie la clé à usbMailto, par le serveur de remplacement de stubs/.
+Public Class LockMailTests
+    Inherits LockedDesktop
+
+    Public Sub New()
+        MyBase.New("moi@exemple.test")
+    End Sub
+
+    Private Sub SendPassword()
+        Ui.Run(Sub() Monitor.Forms.Blok_Frm.sendPWDmailto.PerformClick())
+    End Sub
+
+    <Fact>
+    Public Sub Mail_button_sends_the_key_to_usbMailto()
+        Using server As New SmtpStub()
+            SendPassword()
+            Assert.True(Ui.WaitFor(Function() server.Mails().Length = 1))
+            Assert.Contains("To: moi@exemple.test", server.Mails()(0))
+            Assert.Contains("-> " & Key & " <-", server.Mails()(0))
+            Assert.Equal("Votre mot de passe a étais renvoyé vers le mail que vous avez choisi.", Ui.LastMessage())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Mail_failure_is_written_to_the_error_file()
+        Dim errors = IO.Path.Combine(Application.StartupPath, "msgERROR-USBprotek.txt")
+        IO.File.Delete(errors)
+        SendPassword()
+        Assert.Contains("Kev_EnvoieMail() -- ", IO.File.ReadAllText(errors))
     End Sub
 End Class

@@ -64,6 +64,19 @@ Public Class PanelTests
     End Sub
 
     <Fact>
+    Public Sub Create_key_mails_it_to_the_typed_address()
+        Open("")
+        Using stick As New Stick(), server As New SmtpStub()
+            Ui.Run(Sub() Form().MailClientSend.Text = "moi@exemple.test")
+            Ui.NextFile = IO.Path.Combine(stick.Root, "cle77")
+            ClickKeyButton("cle77")
+            Assert.Equal(1, server.Mails().Length)
+            Assert.Contains("To: moi@exemple.test", server.Mails()(0))
+            Assert.Contains("-> cle77 <-", server.Mails()(0))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Change_key_needs_the_old_password()
         Open("ancien")
         ClickKeyButton("faux")

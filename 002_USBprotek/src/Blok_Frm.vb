@@ -173,7 +173,7 @@ Public Class Blok_Frm
         Mail.To.Add(usbMailto)
         Mail.Subject = "USBprotek Console de récupération - Message automatique"
         Mail.Body = "Bonjour" & ControlChars.CrLf & "Voici votre mot de passe: -> " & ctrlIKsafe & " <-"
-        Dim Smtp As New SmtpClient("smtp.googlemail.com")
+        Dim Smtp As New SmtpClient() ' hôte et port : system.net/mailSettings de App.config
         Smtp.Credentials = New System.Net.NetworkCredential("<SMTP_USER>", "<SMTP_PASSWORD>")
         Smtp.EnableSsl = True
         Try

@@ -298,7 +298,7 @@ Public Class Main_Frm
         mailSending.Body = "Bonjour" & Chr(13) & Chr(10) & _
                            "Voici la clé numérique que vous avez choisie: " & "-> " & Pwd_1.Text & " <- " & "conservez la en cas de perte ou formatage de votre support externe."
 
-        Dim clientMailSend As New System.Net.Mail.SmtpClient("smtp.googlemail.com")
+        Dim clientMailSend As New System.Net.Mail.SmtpClient() ' hôte et port : system.net/mailSettings de App.config
         clientMailSend.Credentials = New System.Net.NetworkCredential("SMTP_USER", "SMTP_PASSWORD")
         clientMailSend.EnableSsl = True
         Try
