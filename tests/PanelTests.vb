@@ -81,7 +81,9 @@ Public Class PanelTests
         Open("ancien")
         ClickKeyButton("faux")
         Assert.StartsWith("Désolé le mot de passe de clé d'accès saisie n'est pas valide", Ui.LastMessage())
+        Dim running = Ui.StartNamed("USBprotek")
         ClickKeyButton("ancien")
+        Assert.True(running.WaitForExit(5000))
         Assert.Equal("Enregistrer clé", Ui.Read(Function() Form().ModifKey_Btn.Text))
         Using stick As New Stick()
             Ui.NextFile = IO.Path.Combine(stick.Root, "nouveau")
@@ -110,9 +112,9 @@ Public Class PanelTests
             Assert.Equal("1", Registry.GetValue(Options, "usbS", Nothing))
             Assert.NotEmpty(CStr(Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", "USBprotek", "")))
             Assert.Equal("1", Registry.GetValue(Options, "usbOne", Nothing))
-            Assert.True(Ui.WaitFor(Function() Monitor("pgrep") = 0))
+            Assert.True(Ui.WaitFor(Function() Ui.Pgrep("pgrep", "bin.USBprotek.exe") = 0))
         Finally
-            Monitor("pkill")
+            Ui.Pgrep("pkill", "bin.USBprotek.exe")
         End Try
         Stick.SetKey("secret2")
         Ui.Run(Sub()
@@ -124,15 +126,13 @@ Public Class PanelTests
         Assert.Null(Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", "USBprotek", Nothing))
     End Sub
 
-    Private Shared Function Monitor(command As String) As Integer
-        Dim p = Process.Start(New ProcessStartInfo(command, "-f bin.USBprotek.exe") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        p.WaitForExit()
-        Return p.ExitCode
-    End Function
-
     <Fact>
-    Public Sub Start_options_are_refused_without_a_key()
+    Public Sub Start_options_are_refused_without_a_key_or_when_running()
         Open("")
+        Dim running = Ui.StartNamed("USBprotek")
+        Ui.Run(Sub() UserClick(Form().chkOPENapp))
+        running.Kill()
+        Assert.Equal("USBprotek est déja en cour d'activité.", Ui.LastMessage())
         Ui.Run(Sub() UserClick(Form().chkSTART))
         Assert.StartsWith("Aucune configuration de clé d'accès", Ui.LastMessage())
         Ui.Run(Sub() UserClick(Form().chkOPENapp))

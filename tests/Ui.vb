@@ -75,6 +75,20 @@ Public Module Ui
         Pump.BeginInvoke(New Action(AddressOf button.PerformClick))
     End Sub
 
+    ' un programme lancé par un autre tourne sous mono : on le trouve par sa ligne de commande (pgrep/pkill -f)
+    Public Function Pgrep(command As String, pattern As String) As Integer
+        Dim p = Process.Start(New ProcessStartInfo(command, "-f " & pattern) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        p.WaitForExit()
+        Return p.ExitCode
+    End Function
+
+    ' un processus natif de ce nom (copie du stand-in explorer) : Mono nomme « mono » les programmes .NET qu'il fait tourner
+    Public Function StartNamed(name As String) As Process
+        Dim exe = IO.Path.Combine(Environment.GetEnvironmentVariable("temp"), name)
+        IO.File.Copy(IO.Path.Combine(Application.StartupPath, "..", "stubs", "explorer"), exe, True)
+        Return Process.Start(New ProcessStartInfo(exe) With {.UseShellExecute = False})
+    End Function
+
     Public Function LastMessage() As String
         SyncLock Messages
             Return If(Messages.Count = 0, "", Messages(Messages.Count - 1))

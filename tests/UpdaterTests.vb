@@ -19,20 +19,6 @@ Public Class UpdaterTests
         Ui.Run(Sub() Form().WB_web.Navigate(url))
     End Sub
 
-    ' un processus du nom de killAPP (copie du stand-in explorer)
-    Private Function StartKillApp() As Process
-        Dim exe = IO.Path.Combine(Temp, Ui.Read(Function() Form().killAPP_txt.Text))
-        IO.File.Copy(IO.Path.Combine(Application.StartupPath, "..", "stubs", "explorer"), exe, True)
-        Return Process.Start(New ProcessStartInfo(exe) With {.UseShellExecute = False})
-    End Function
-
-    ' la mise à jour lancée tourne sous mono : on la cherche par sa ligne de commande
-    Private Shared Function Pgrep(command As String) As Integer
-        Dim p = Process.Start(New ProcessStartInfo(command, "-f USBprotek_setup.exe") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        p.WaitForExit()
-        Return p.ExitCode
-    End Function
-
     <Fact>
     Public Sub Reads_the_ini_and_opens_the_vendor_page()
         Open()
@@ -44,7 +30,7 @@ Public Class UpdaterTests
     <Fact>
     Public Sub Update_page_ends_the_program()
         Open()
-        Dim app = StartKillApp()
+        Dim app = Ui.StartNamed(Ui.Read(Function() Form().killAPP_txt.Text))
         Reach(Function() Form().LinkPageDownload_txt.Text)
         Assert.True(app.WaitForExit(10000))
     End Sub
@@ -65,16 +51,16 @@ Public Class UpdaterTests
                                                    context.Response.Close()
                                                End Sub)
         Try
-            Dim app = StartKillApp()
+            Dim app = Ui.StartNamed(Ui.Read(Function() Form().killAPP_txt.Text))
             Reach(Function() Form().LinkSoftDownload_txt.Text)
             Assert.True(serving.Wait(10000))
             Assert.True(app.WaitForExit(10000))
             Assert.True(Ui.WaitFor(Function() Form().AbsoluteUri_txt.Text.EndsWith("/fin.html")))
             Assert.Equal(IO.File.ReadAllBytes(IO.Path.Combine(Application.StartupPath, "updt.exe")), IO.File.ReadAllBytes(setup))
-            Assert.True(Ui.WaitFor(Function() Pgrep("pgrep") = 0))
+            Assert.True(Ui.WaitFor(Function() Ui.Pgrep("pgrep", "USBprotek_setup.exe") = 0))
         Finally
             server.Close()
-            Pgrep("pkill")
+            Ui.Pgrep("pkill", "USBprotek_setup.exe")
         End Try
     End Sub
 
