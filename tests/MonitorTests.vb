@@ -49,6 +49,8 @@ Public Class MonitorTests
     Public Sub Lock_ends_the_shell_and_goes_when_the_key_is_back()
         Dim shell = Process.Start("explorer")
         Assert.True(shell.WaitForExit(5000))
+        Ui.Run(Sub() Monitor.Forms.Blok_Frm.Close())
+        Assert.True(Ui.Read(Function() Locked()))
         IO.File.WriteAllText(IO.Path.Combine(Stick.Root, Key), "cle")
         Assert.True(Ui.WaitFor(Function() Not Locked() AndAlso Monitor.Forms.Main_Frm.valFenOpen = 0))
         Assert.True(Ui.WaitFor(Function() Shells() > 0))
@@ -65,11 +67,16 @@ Public Class MonitorTests
         Assert.StartsWith("Désolé le mot de passe", Ui.LastMessage())
         Assert.True(Ui.Read(Function() Locked()))
 
-        Ui.NextFile = IO.Path.Combine(Stick.Root, Key)
+        Ui.NextFile = Nothing
         Ui.Run(Sub()
                    blok.PwdRecovery.Text = Key
                    blok.Safe_Btn.PerformClick()
                End Sub)
+        Assert.StartsWith("L'opération a étais annulé", Ui.LastMessage())
+        Assert.True(Ui.Read(Function() Locked() AndAlso Monitor.Forms.Main_Frm.Timo.Enabled))
+
+        Ui.NextFile = IO.Path.Combine(Stick.Root, Key)
+        Ui.Run(Sub() blok.Safe_Btn.PerformClick())
         Assert.Contains("USBprotek by Vendor Studio", IO.File.ReadAllText(IO.Path.Combine(Stick.Root, Key)))
         Assert.True(IO.File.Exists(IO.Path.Combine(Stick.Root, "autorun.inf")))
         Assert.True(IO.File.Exists(IO.Path.Combine(Stick.Root, "icousb.ico")))
