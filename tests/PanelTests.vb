@@ -112,9 +112,9 @@ Public Class PanelTests
             Assert.Equal("1", Registry.GetValue(Options, "usbS", Nothing))
             Assert.NotEmpty(CStr(Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", "USBprotek", "")))
             Assert.Equal("1", Registry.GetValue(Options, "usbOne", Nothing))
-            Assert.True(Ui.WaitFor(Function() Ui.Pgrep("pgrep", "bin.USBprotek.exe") = 0))
+            Assert.True(Ui.WaitFor(Function() Ui.Exec("pgrep", "-f bin.USBprotek.exe") = 0))
         Finally
-            Ui.Pgrep("pkill", "bin.USBprotek.exe")
+            Ui.Exec("pkill", "-f bin.USBprotek.exe")
         End Try
         Stick.SetKey("secret2")
         Ui.Run(Sub()

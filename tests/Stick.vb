@@ -9,9 +9,8 @@ Public Class Stick
     End Sub
 
     Public Shared Sub Sh(cmd As String, args As String)
-        Dim p = Process.Start(New ProcessStartInfo(cmd, args) With {.UseShellExecute = False})
-        p.WaitForExit()
-        If p.ExitCode <> 0 Then Throw New Exception(cmd & " " & args & " : " & p.ExitCode)
+        Dim code = Ui.Exec(cmd, args)
+        If code <> 0 Then Throw New Exception(cmd & " " & args & " : " & code)
     End Sub
 
     Public Shared Sub SetKey(value As String)

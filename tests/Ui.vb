@@ -75,9 +75,9 @@ Public Module Ui
         Pump.BeginInvoke(New Action(AddressOf button.PerformClick))
     End Sub
 
-    ' un programme lancé par un autre tourne sous mono : on le trouve par sa ligne de commande (pgrep/pkill -f)
-    Public Function Pgrep(command As String, pattern As String) As Integer
-        Dim p = Process.Start(New ProcessStartInfo(command, "-f " & pattern) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+    ' une commande du système, son code de sortie (un programme lancé par un autre tourne sous mono : pgrep/pkill -f le trouvent)
+    Public Function Exec(command As String, args As String) As Integer
+        Dim p = Process.Start(New ProcessStartInfo(command, args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         p.WaitForExit()
         Return p.ExitCode
     End Function

@@ -57,10 +57,10 @@ Public Class UpdaterTests
             Assert.True(app.WaitForExit(10000))
             Assert.True(Ui.WaitFor(Function() Form().AbsoluteUri_txt.Text.EndsWith("/fin.html")))
             Assert.Equal(IO.File.ReadAllBytes(IO.Path.Combine(Application.StartupPath, "updt.exe")), IO.File.ReadAllBytes(setup))
-            Assert.True(Ui.WaitFor(Function() Ui.Pgrep("pgrep", "USBprotek_setup.exe") = 0))
+            Assert.True(Ui.WaitFor(Function() Ui.Exec("pgrep", "-f USBprotek_setup.exe") = 0))
         Finally
             server.Close()
-            Ui.Pgrep("pkill", "USBprotek_setup.exe")
+            Ui.Exec("pkill", "-f USBprotek_setup.exe")
         End Try
     End Sub
 
