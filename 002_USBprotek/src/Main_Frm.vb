@@ -1,7 +1,6 @@
 Public Class Main_Frm
 
     Public valFenOpen As Integer = 0
-    Private ctrlIK As String
     Private NotifERROR As String
 
     '--- LOAD - lancement de la surveillance, la fenêtre reste invisible
@@ -21,7 +20,7 @@ Public Class Main_Frm
     '--- Contrôle de la clé d'accès à la racine des lecteurs prêts
     Private Sub Timo_Tick(sender As System.Object, e As System.EventArgs) Handles Timo.Tick
         Try
-            ctrlIK = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Adobe\Param\8750", "Level", Nothing)
+            Dim ctrlIK As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Adobe\Param\8750", "Level", Nothing)
             Dim cleOK As Boolean = False
             If ctrlIK <> "" Then
                 For Each lecteur As IO.DriveInfo In IO.DriveInfo.GetDrives()
