@@ -81,7 +81,7 @@ Public Class PanelTests
         Open("ancien")
         ClickKeyButton("faux")
         Assert.StartsWith("Désolé le mot de passe de clé d'accès saisie n'est pas valide", Ui.LastMessage())
-        Dim running = Ui.StartNamed("USBprotek")
+        Dim running = Ui.StartMonitor()
         ClickKeyButton("ancien")
         Assert.True(running.WaitForExit(5000))
         Assert.Equal("Enregistrer clé", Ui.Read(Function() Form().ModifKey_Btn.Text))
@@ -129,7 +129,7 @@ Public Class PanelTests
     <Fact>
     Public Sub Start_options_are_refused_without_a_key_or_when_running()
         Open("")
-        Dim running = Ui.StartNamed("USBprotek")
+        Dim running = Ui.StartMonitor()
         Ui.Run(Sub() UserClick(Form().chkOPENapp))
         running.Kill()
         Assert.Equal("USBprotek est déja en cour d'activité.", Ui.LastMessage())

@@ -6,7 +6,7 @@ Public Class SmtpStub
 
     Public Sub New()
         Dim home = Environment.GetEnvironmentVariable("HOME")
-        Dim args = {IO.Path.Combine(Application.StartupPath, "..", "stubs", "smtp_server.py"), "127.0.0.1", "8025", home & "/smtp-cert.pem", home & "/smtp-key.pem", Folder}
+        Dim args = {IO.Path.Combine(Ui.Install, "..", "stubs", "smtp_server.py"), "127.0.0.1", "8025", home & "/smtp-cert.pem", home & "/smtp-key.pem", Folder}
         Server = Process.Start(New ProcessStartInfo("/usr/bin/python3", String.Join(" ", args)) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Server.StandardOutput.ReadLine() ' smtp ready
     End Sub

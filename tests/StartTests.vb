@@ -1,6 +1,6 @@
 Imports Xunit
 
-' Chaque programme démarre comme sa commande du README le lance (mono, sous le Xvfb des tests) et ouvre sa fenêtre.
+' Chaque programme démarre comme sa commande du README le lance (depuis bin/, sous le Xvfb des tests) et ouvre sa fenêtre.
 Public Class StartTests
 
     Public Shared Function WindowTitles() As String
@@ -12,8 +12,8 @@ Public Class StartTests
         Return text
     End Function
 
-    Public Shared Function StartsWithWindow(exe As String, title As String) As Boolean
-        Dim p = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(Application.StartupPath, exe) & """") With {.UseShellExecute = False})
+    Public Shared Function StartsWithWindow(command As String, args As String, title As String) As Boolean
+        Dim p = Process.Start(New ProcessStartInfo(command, args) With {.UseShellExecute = False, .WorkingDirectory = Ui.Install})
         Try
             Dim limit = DateTime.Now.AddSeconds(20)
             While DateTime.Now < limit AndAlso Not p.HasExited
@@ -29,17 +29,17 @@ Public Class StartTests
 
     <Fact>
     Public Sub Updater_opens_its_window()
-        Assert.True(StartsWithWindow("updt.exe", "Outils de mise à jour du logiciel "))
+        Assert.True(StartsWithWindow("mono", "updt.exe", "Outils de mise à jour du logiciel "))
     End Sub
 
     <Fact>
     Public Sub Monitor_locks_without_key()
         Stick.SetKey("absente")
-        Assert.True(StartsWithWindow("USBprotek.exe", "USBprotek is ON"))
+        Assert.True(StartsWithWindow(IO.Path.Combine(Ui.Install, "USBprotek.exe"), "", "USBprotek is ON"))
     End Sub
 
     <Fact>
     Public Sub Panel_opens_its_window()
-        Assert.True(StartsWithWindow("USBprotek_cfg.exe", "Configuration USBprotek"))
+        Assert.True(StartsWithWindow("mono", "USBprotek_cfg.exe", "Configuration USBprotek"))
     End Sub
 End Class

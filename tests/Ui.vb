@@ -82,11 +82,12 @@ Public Module Ui
         Return p.ExitCode
     End Function
 
-    ' un processus natif de ce nom (copie du stand-in explorer) : Mono nomme « mono » les programmes .NET qu'il fait tourner
-    Public Function StartNamed(name As String) As Process
-        Dim exe = IO.Path.Combine(Environment.GetEnvironmentVariable("temp"), name)
-        IO.File.Copy(IO.Path.Combine(Application.StartupPath, "..", "stubs", "explorer"), exe, True)
-        Return Process.Start(New ProcessStartInfo(exe) With {.UseShellExecute = False})
+    ' le dossier d'installation des commandes du README (bin/), où le moniteur est l'exe natif USBprotek.exe
+    Public ReadOnly Install As String = IO.Path.GetFullPath(IO.Path.Combine(Application.StartupPath, "..", "..", "bin"))
+
+    ' le moniteur natif, lancé depuis son dossier comme le dit le README : les autres programmes le trouvent sous le nom USBprotek
+    Public Function StartMonitor() As Process
+        Return Process.Start(New ProcessStartInfo(IO.Path.Combine(Install, "USBprotek.exe")) With {.UseShellExecute = False, .WorkingDirectory = Install})
     End Function
 
     Public Function LastMessage() As String

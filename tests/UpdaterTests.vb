@@ -30,7 +30,7 @@ Public Class UpdaterTests
     <Fact>
     Public Sub Update_page_ends_the_program()
         Open()
-        Dim app = Ui.StartNamed(Ui.Read(Function() Form().killAPP_txt.Text))
+        Dim app = Ui.StartMonitor()
         Reach(Function() Form().LinkPageDownload_txt.Text)
         Assert.True(app.WaitForExit(10000))
     End Sub
@@ -51,7 +51,7 @@ Public Class UpdaterTests
                                                    context.Response.Close()
                                                End Sub)
         Try
-            Dim app = Ui.StartNamed(Ui.Read(Function() Form().killAPP_txt.Text))
+            Dim app = Ui.StartMonitor()
             Reach(Function() Form().LinkSoftDownload_txt.Text)
             Assert.True(serving.Wait(10000))
             Assert.True(app.WaitForExit(10000))
