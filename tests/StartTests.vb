@@ -12,8 +12,7 @@ Public Class StartTests
         Return text
     End Function
 
-    Public Shared Function StartsWithWindow(command As String, args As String, title As String) As Boolean
-        Dim p = Process.Start(New ProcessStartInfo(command, args) With {.UseShellExecute = False, .WorkingDirectory = Ui.Install})
+    Public Shared Function StartsWithWindow(p As Process, title As String) As Boolean
         Try
             Dim limit = DateTime.Now.AddSeconds(20)
             While DateTime.Now < limit AndAlso Not p.HasExited
@@ -29,17 +28,17 @@ Public Class StartTests
 
     <Fact>
     Public Sub Updater_opens_its_window()
-        Assert.True(StartsWithWindow("mono", "updt.exe", "Outils de mise à jour du logiciel "))
+        Assert.True(StartsWithWindow(Ui.StartInstalled("mono", "updt.exe"), "Outils de mise à jour du logiciel "))
     End Sub
 
     <Fact>
     Public Sub Monitor_locks_without_key()
         Stick.SetKey("absente")
-        Assert.True(StartsWithWindow(IO.Path.Combine(Ui.Install, "USBprotek.exe"), "", "USBprotek is ON"))
+        Assert.True(StartsWithWindow(Ui.StartMonitor(), "USBprotek is ON"))
     End Sub
 
     <Fact>
     Public Sub Panel_opens_its_window()
-        Assert.True(StartsWithWindow("mono", "USBprotek_cfg.exe", "Configuration USBprotek"))
+        Assert.True(StartsWithWindow(Ui.StartInstalled("mono", "USBprotek_cfg.exe"), "Configuration USBprotek"))
     End Sub
 End Class

@@ -85,9 +85,14 @@ Public Module Ui
     ' le dossier d'installation des commandes du README (bin/), où le moniteur est l'exe natif USBprotek.exe
     Public ReadOnly Install As String = IO.Path.GetFullPath(IO.Path.Combine(Application.StartupPath, "..", "..", "bin"))
 
-    ' le moniteur natif, lancé depuis son dossier comme le dit le README : les autres programmes le trouvent sous le nom USBprotek
+    ' un programme lancé depuis le dossier d'installation, comme le dit le README
+    Public Function StartInstalled(command As String, Optional args As String = "") As Process
+        Return Process.Start(New ProcessStartInfo(command, args) With {.UseShellExecute = False, .WorkingDirectory = Install})
+    End Function
+
+    ' le moniteur natif : les autres programmes le trouvent sous le nom USBprotek
     Public Function StartMonitor() As Process
-        Return Process.Start(New ProcessStartInfo(IO.Path.Combine(Install, "USBprotek.exe")) With {.UseShellExecute = False, .WorkingDirectory = Install})
+        Return StartInstalled(IO.Path.Combine(Install, "USBprotek.exe"))
     End Function
 
     Public Function LastMessage() As String
