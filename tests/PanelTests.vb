@@ -107,10 +107,14 @@ Public Class PanelTests
                    UserClick(Form().chkSTART)
                    UserClick(Form().chkOPENapp)
                End Sub)
+        ' lancé depuis un autre dossier, le panneau inscrit quand même le moniteur de son propre dossier dans Run
+        Dim folder = Environment.CurrentDirectory
+        Environment.CurrentDirectory = IO.Path.GetTempPath()
         Try
             Ui.Run(Sub() Form().Close())
+            Environment.CurrentDirectory = folder
             Assert.Equal("1", Registry.GetValue(Options, "usbS", Nothing))
-            Assert.NotEmpty(CStr(Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", "USBprotek", "")))
+            Assert.Equal(IO.Path.Combine(Application.StartupPath, "USBprotek.exe"), Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", "USBprotek", ""))
             Assert.Equal("1", Registry.GetValue(Options, "usbOne", Nothing))
             Assert.True(Ui.WaitFor(Function() Ui.Exec("pgrep", "-f bin.USBprotek.exe") = 0))
         Finally

@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports Xunit
 Imports Updater = updt.My.MyProject
 
@@ -33,6 +34,11 @@ Public Class UpdaterTests
         Dim app = Ui.StartMonitor()
         Reach(Function() Form().LinkPageDownload_txt.Text)
         Assert.True(app.WaitForExit(10000))
+        ' la page a un cadre : son chargement fini, la page reste la même et rien ne se relance
+        Dim again = Ui.StartMonitor()
+        Ui.Run(Sub() GetType(WebBrowser).GetMethod("OnDocumentCompleted", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Form().WB_web, {New WebBrowserDocumentCompletedEventArgs(New Uri("http://localhost:8750/cadre.html"))}))
+        Assert.False(again.WaitForExit(2000))
+        again.Kill()
     End Sub
 
     <Fact>

@@ -85,7 +85,7 @@ Public Class Main_Frm
 
     Private Sub WB_web_DocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WB_web.DocumentCompleted
         Try
-            AbsoluteUri_txt.Text = WB_web.Url.AbsoluteUri
+            AbsoluteUri_txt.Text = e.Url.AbsoluteUri
             If AbsoluteUri_txt.Text = LinkPageDownload_txt.Text Then
                 Try
                     Dim processes As Process()
@@ -95,7 +95,7 @@ Public Class Main_Frm
                         processes(i).Kill()
                     Next
                 Catch ex As Exception
-
+                    Throw
                 End Try
 
                 Process.Start(LinkUpdate_txt.Text)
@@ -114,7 +114,7 @@ Public Class Main_Frm
                         processes(i).Kill()
                     Next
                 Catch ex As Exception
-
+                    Throw
                 End Try
 
                 Call InstallUPDT()

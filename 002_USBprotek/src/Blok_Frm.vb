@@ -179,8 +179,10 @@ Public Class Blok_Frm
         Try
             Smtp.Send(Mail)
             Mail.Dispose()
+            Smtp.Dispose()
         Catch ex As Exception
             Mail.Dispose()
+            Smtp.Dispose()
             'Alert
             NotifERRORb = "Kev_EnvoieMail() -- " & ex.Message
             AlertERROR()

@@ -76,7 +76,7 @@ Public Class Main_Frm
                 Process.Start(Application.StartupPath & "\USBprotek.exe")
             End If
 
-            Dim DirectoryName As String = Path.GetFullPath("USBprotek.exe")
+            Dim DirectoryName As String = Path.Combine(Application.StartupPath, "USBprotek.exe")
             Dim AppName As String = DirectoryName
 
             If chkSTART.Checked = True Then
@@ -195,7 +195,7 @@ Public Class Main_Frm
                         MyProcess(iCpt).Kill()
                     Next
                 Catch ex As Exception
-
+                    Throw
                 End Try
 
                 Pwd_1.Text = ""
@@ -304,8 +304,10 @@ Public Class Main_Frm
         Try
             clientMailSend.Send(mailSending)
             mailSending.Dispose()
+            clientMailSend.Dispose()
         Catch ex As Exception
             mailSending.Dispose()
+            clientMailSend.Dispose()
             NotifERROR = "Kev_EnvoieMail() -- " & ex.Message
             AlertERROR()
         End Try
