@@ -112,12 +112,12 @@ Public Class PanelTests
         Environment.CurrentDirectory = IO.Path.GetTempPath()
         Try
             Ui.Run(Sub() Form().Close())
-            Environment.CurrentDirectory = folder
             Assert.Equal("1", Registry.GetValue(Options, "usbS", Nothing))
             Assert.Equal(IO.Path.Combine(Application.StartupPath, "USBprotek.exe"), Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", "USBprotek", ""))
             Assert.Equal("1", Registry.GetValue(Options, "usbOne", Nothing))
             Assert.True(Ui.WaitFor(Function() Ui.Exec("pgrep", "-f bin.USBprotek.exe") = 0))
         Finally
+            Environment.CurrentDirectory = folder
             Ui.Exec("pkill", "-f bin.USBprotek.exe")
         End Try
         Stick.SetKey("secret2")
