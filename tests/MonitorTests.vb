@@ -1,7 +1,7 @@
 Imports Xunit
 Imports Monitor = USBprotek.My.MyProject
 
-' 002_USBprotek : le moniteur (Main_Frm, instance par défaut) démarré sans sa clé, la fenêtre de blocage ouverte.
+' USBprotek : le moniteur (Main_Frm, instance par défaut) démarré sans sa clé, la fenêtre de blocage ouverte.
 Public MustInherit Class LockedDesktop
     Implements IDisposable
     Protected ReadOnly Stick As New Stick()

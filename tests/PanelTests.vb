@@ -3,7 +3,7 @@ Imports Microsoft.Win32
 Imports Xunit
 Imports Panel = USBprotek_cfg.My.MyProject
 
-' 003_USBprotekcfg : le panneau de configuration (instance par défaut de Main_Frm), ses dialogues répondus comme par un utilisateur.
+' USBprotek_cfg : le panneau de configuration (instance par défaut de Main_Frm), ses dialogues répondus comme par un utilisateur.
 Public Class PanelTests
     Implements IDisposable
     Private Const Options As String = "HKEY_CURRENT_USER\Software\USBprotek"

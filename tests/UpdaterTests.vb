@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports Xunit
 Imports Updater = updt.My.MyProject
 
-' 001_updt : la fenêtre de mise à jour (instance par défaut de Main_Frm) lit updtCONF.ini et suit les pages.
+' updt : la fenêtre de mise à jour (instance par défaut de Main_Frm) lit updtCONF.ini et suit les pages.
 Public Class UpdaterTests
     Implements IDisposable
     Private ReadOnly Temp As String = Environment.GetEnvironmentVariable("temp")
