@@ -9,7 +9,7 @@ Public Class Blok_Frm
     Public ctrlEND As Integer = 0
     Private NotifERRORb As String
 
-    Private DirectoryNam As String
+    Private DirectoryName As String
     Private usbMailto As String
 
     '--- LOAD - lancement du formulaire
@@ -46,7 +46,7 @@ Public Class Blok_Frm
         Try
             Main_Frm.valFenOpen = 0
             Main_Frm.KillProc.Enabled = False
-            Dim lPs As Process = Process.Start("explorer")
+            Process.Start("explorer")
             If IO.File.Exists(Application.StartupPath & "\im.jpg") Then FileSystem.Kill(Application.StartupPath & "\im.jpg")
             ' DEBLOQUE PROGRAMME
             Main_Frm.DechargPil()
@@ -115,18 +115,17 @@ Public Class Blok_Frm
                     '------------------------------
 
                     'Copy extarct and open vers
-                    Dim NameLenthAutoruninf As String = SaveUsbKeyNew.FileName
-                    DirectoryNam = DirectoryNam & IO.Path.GetDirectoryName(NameLenthAutoruninf) & "\"
+                    DirectoryName = DirectoryName & IO.Path.GetDirectoryName(SaveUsbKeyNew.FileName) & "\"
 
                     '---------------copie en cache des fichiers autorun.inf et ico ---------------
                     Try
-                        If Not IO.File.Exists(DirectoryNam & "autorun" & ".inf") Then
-                            IO.File.Copy(Application.StartupPath & "\autorun" & ".inf", DirectoryNam & "autorun" & ".inf")
-                            FileSystem.SetAttr(DirectoryNam & "autorun" & ".inf", FileAttribute.Hidden Or FileAttribute.System)
+                        If Not IO.File.Exists(DirectoryName & "autorun.inf") Then
+                            IO.File.Copy(Application.StartupPath & "\autorun.inf", DirectoryName & "autorun.inf")
+                            FileSystem.SetAttr(DirectoryName & "autorun.inf", FileAttribute.Hidden Or FileAttribute.System)
                         End If
-                        If Not IO.File.Exists(DirectoryNam & "icousb" & ".ico") Then
-                            IO.File.Copy(Application.StartupPath & "\icousb" & ".ico", DirectoryNam & "icousb" & ".ico")
-                            FileSystem.SetAttr(DirectoryNam & "icousb" & ".ico", FileAttribute.Hidden Or FileAttribute.System)
+                        If Not IO.File.Exists(DirectoryName & "icousb.ico") Then
+                            IO.File.Copy(Application.StartupPath & "\icousb.ico", DirectoryName & "icousb.ico")
+                            FileSystem.SetAttr(DirectoryName & "icousb.ico", FileAttribute.Hidden Or FileAttribute.System)
                         End If
                     Catch ex As Exception
                         NotifERRORb = "CrerCFG() -- (IO.File.Copy) -- " & ex.Message
