@@ -4,7 +4,7 @@ Imports system.net.mail
 
 Public Class Main_Frm
     Dim ctrlIKcfg As String
-    Dim usbS, usbU, usbI, usbF, usbM, usbOne, usbURLi, StartOk, NotifERROR, DirectoryNam As String
+    Dim usbS, usbU, usbI, usbF, usbM, usbOne, usbURLi, StartOk, NotifERROR, DirectoryName As String
     Dim usbMailto As String
 
     Private Sub Main_Frm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -76,8 +76,7 @@ Public Class Main_Frm
                 Process.Start(Application.StartupPath & "\USBprotek.exe")
             End If
 
-            Dim DirectoryName As String = Path.Combine(Application.StartupPath, "USBprotek.exe")
-            Dim AppName As String = DirectoryName
+            Dim AppName As String = Path.Combine(Application.StartupPath, "USBprotek.exe")
 
             If chkSTART.Checked = True Then
                 Dim RegKey As Microsoft.Win32.RegistryKey
@@ -243,23 +242,22 @@ Public Class Main_Frm
 
                     Dim nomComplet As String = .FileName
                     Dim sw As System.IO.StreamWriter = System.IO.File.AppendText(nomComplet)
-                    sw.Write("USBprotek by NORLATOR MEDIA" & Chr(13) & Chr(10) & _
-                             "http://www.software.example/USBprotek" & Chr(13) & Chr(10) & _
+                    sw.Write("USBprotek by NORLATOR MEDIA" & ControlChars.CrLf & _
+                             "http://www.software.example/USBprotek" & ControlChars.CrLf & _
                              "support@software.example")
                     sw.WriteLine()
                     sw.Close()
                     SetAttr(nomComplet, vbHidden + vbSystem)
 
-                    Dim FonctLabyDir As String = .FileName
-                    DirectoryNam = IO.Path.GetDirectoryName(FonctLabyDir) & "\"
+                    DirectoryName = IO.Path.GetDirectoryName(.FileName) & "\"
                     Try
-                        If IO.File.Exists(DirectoryNam & "autorun.inf") = False Then
-                            IO.File.Copy(Application.StartupPath & "\autorun.inf", DirectoryNam & "autorun.inf")
-                            SetAttr(DirectoryNam & "autorun.inf", vbHidden + vbSystem)
+                        If IO.File.Exists(DirectoryName & "autorun.inf") = False Then
+                            IO.File.Copy(Application.StartupPath & "\autorun.inf", DirectoryName & "autorun.inf")
+                            SetAttr(DirectoryName & "autorun.inf", vbHidden + vbSystem)
                         End If
-                        If IO.File.Exists(DirectoryNam & "icousb.ico") = False Then
-                            IO.File.Copy(Application.StartupPath & "\icousb.ico", DirectoryNam & "icousb.ico")
-                            SetAttr(DirectoryNam & "icousb.ico", vbHidden + vbSystem)
+                        If IO.File.Exists(DirectoryName & "icousb.ico") = False Then
+                            IO.File.Copy(Application.StartupPath & "\icousb.ico", DirectoryName & "icousb.ico")
+                            SetAttr(DirectoryName & "icousb.ico", vbHidden + vbSystem)
                         End If
 
                     Catch ex As Exception
@@ -276,7 +274,7 @@ Public Class Main_Frm
                         Kev_EnvoieMail()
                     End If
                     Opacity = 0
-                    MsgBox("USBprotek a étais correctement configuré." & Chr(13) & Chr(10) & _
+                    MsgBox("USBprotek a étais correctement configuré." & ControlChars.CrLf & _
                            "Pour démarrer USBprotek à la fermeture de cette fenêtre, cliqué sur l'option Démarrer USBprotek, vous pouvez aussi le démarrer manuellement en cliquant sur le fichier USBprotek dans len menu démarrer.", MsgBoxStyle.OkOnly)
                     Opacity = 100
                 Else
@@ -295,7 +293,7 @@ Public Class Main_Frm
         mailSending.From = New Net.Mail.MailAddress("sender@software.example")
         mailSending.To.Add(MailClientSend.Text)
         mailSending.Subject = "USBprotek clé numérique - Message automatique"
-        mailSending.Body = "Bonjour" & Chr(13) & Chr(10) & _
+        mailSending.Body = "Bonjour" & ControlChars.CrLf & _
                            "Voici la clé numérique que vous avez choisie: " & "-> " & Pwd_1.Text & " <- " & "conservez la en cas de perte ou formatage de votre support externe."
 
         Dim clientMailSend As New System.Net.Mail.SmtpClient() ' hôte et port : system.net/mailSettings de App.config
@@ -343,9 +341,7 @@ Public Class Main_Frm
     Private Sub chkOPENapp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkOPENapp.Click
         Try
             Dim MyProcess() As Process = System.Diagnostics.Process.GetProcessesByName("USBprotek")
-            Dim OpenOK As Boolean = False
             If MyProcess.Length > 0 Then
-                OpenOK = True
                 MsgBox("USBprotek est déja en cour d'activité.", MsgBoxStyle.Information, Nothing)
                 chkOPENapp.Checked = False
                 Exit Sub
@@ -377,16 +373,16 @@ Public Class Main_Frm
     Private Sub erazIMG_Btn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles erazIMG_Btn.Click
 
         Try
-            Dim ImagefileName As OpenFileDialog = New OpenFileDialog()
-            ImagefileName.InitialDirectory = "c:\"
-            ImagefileName.Filter = "JPG (*.jpg)|*.jpg|PNG (*.png)|*.png"
-            ImagefileName.FilterIndex = 1
-            ImagefileName.RestoreDirectory = True
+            Dim ImageDialog As New OpenFileDialog()
+            ImageDialog.InitialDirectory = "c:\"
+            ImageDialog.Filter = "JPG (*.jpg)|*.jpg|PNG (*.png)|*.png"
+            ImageDialog.FilterIndex = 1
+            ImageDialog.RestoreDirectory = True
 
-            If ImagefileName.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                Dim Fich As System.IO.Stream = ImagefileName.OpenFile()
+            If ImageDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                Dim Fich As System.IO.Stream = ImageDialog.OpenFile()
                 If (Fich IsNot Nothing) Then
-                    URLimgPerso.Text = ImagefileName.FileName
+                    URLimgPerso.Text = ImageDialog.FileName
                     Fich.Close()
                 End If
             Else
@@ -433,8 +429,8 @@ Public Class Main_Frm
     Private Sub Help_Pwd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Help_Pwd.Click
         Try
             Opacity = 0
-            MsgBox("N'oubliez pas votre mot de passe. Bien que la sécurité offerte par USBprotek soit orienté particuliers, les opérations pour le débloquer sans mot de passe sont complexe et ne sont pas à la portée de tous. Conservez précieusement votre mot de passe !" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & _
-                   "Norlator Media ne pourra être tenu pour responsable de toutes indisponibilité d'accès à votre PC. Vous utilisez USBprotek en connaissance de cause." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & _
+            MsgBox("N'oubliez pas votre mot de passe. Bien que la sécurité offerte par USBprotek soit orienté particuliers, les opérations pour le débloquer sans mot de passe sont complexe et ne sont pas à la portée de tous. Conservez précieusement votre mot de passe !" & ControlChars.CrLf & ControlChars.CrLf & _
+                   "Norlator Media ne pourra être tenu pour responsable de toutes indisponibilité d'accès à votre PC. Vous utilisez USBprotek en connaissance de cause." & ControlChars.CrLf & ControlChars.CrLf & _
                    "Si vous n'étes pas certains de le mémoriser, renseigner votre mail dans l'espace prévue cela vous permettra de le récupérer en cas de probléme.", MsgBoxStyle.Exclamation)
             Opacity = 100
         Catch ex As Exception
@@ -445,8 +441,8 @@ Public Class Main_Frm
 
     Private Sub Help_CtrlOpenSeul_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Help_CtrlOpenSeul.Click
         Opacity = 0
-        MsgBox("Si vous cochez cette option USBprotek vérifira la présence de votre clé numérique uniquement au démarrage du PC." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & _
-               "Si l'option est déchoché USBprotek vérifira si votre clé numérique (USB etc) est constamment connecté au PC, si vous enlevé la clé numérique (USB etc), le bureau se bloquera automatiquement." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & _
+        MsgBox("Si vous cochez cette option USBprotek vérifira la présence de votre clé numérique uniquement au démarrage du PC." & ControlChars.CrLf & ControlChars.CrLf & _
+               "Si l'option est déchoché USBprotek vérifira si votre clé numérique (USB etc) est constamment connecté au PC, si vous enlevé la clé numérique (USB etc), le bureau se bloquera automatiquement." & ControlChars.CrLf & ControlChars.CrLf & _
                " Visitez l'aide en ligne pour bien comprendre la distinction entre ses deux modes et les avantages de l'un et l'autre.", MsgBoxStyle.Information)
         Opacity = 100
     End Sub
@@ -465,7 +461,7 @@ Public Class Main_Frm
     Private Sub Help_Mail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Help_Mail.Click
         Try
             Opacity = 0
-            MsgBox("Si vous voulez recevoir une copie de votre mot de passe sur votre boite mail, renseignez le dans l'espace prévue." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & _
+            MsgBox("Si vous voulez recevoir une copie de votre mot de passe sur votre boite mail, renseignez le dans l'espace prévue." & ControlChars.CrLf & ControlChars.CrLf & _
                    "Cette option vous permettra aussi de vous faire renvoyer votre mot de passe via la console de récupération en cas de perte. (conseillé)", MsgBoxStyle.Information)
             Opacity = 100
         Catch ex As Exception
@@ -476,7 +472,7 @@ Public Class Main_Frm
 
     Private Sub Help_Buy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Help_Buy.Click
         Opacity = 0
-        MsgBox("Acetez la version compléte au prix d'aun simple appel téléphonique Allopass sécurisé." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & _
+        MsgBox("Acetez la version compléte au prix d'aun simple appel téléphonique Allopass sécurisé." & ControlChars.CrLf & ControlChars.CrLf & _
                "La version compléte vous permet de profiter de toutes les options de USBprotek sans limite, seulement pour 1.80€ (France)", MsgBoxStyle.Information)
         Opacity = 100
     End Sub
@@ -484,14 +480,14 @@ Public Class Main_Frm
     Private Sub AlertERROR()
         Try
             Dim sw As System.IO.StreamWriter = System.IO.File.AppendText(Application.StartupPath & "\msgERROR-USBprotek.txt")
-            sw.Write("############################################################" & Chr(13) & Chr(10))
-            sw.Write(Date.Now & " - " & "Main_Frm_USBprotek-cfg free version" & " - " & Chr(13) & Chr(10))
-            sw.Write("Informations configuration:" & Chr(13) & Chr(10))
-            sw.Write("usbS: " & usbS & Chr(13) & Chr(10))
-            sw.Write("StartOk: " & StartOk & Chr(13) & Chr(10))
-            sw.Write("------------------------------------------------------------" & Chr(13) & Chr(10))
-            sw.Write(NotifERROR & Chr(13) & Chr(10))
-            sw.Write("############################################################" & Chr(13) & Chr(10))
+            sw.Write("############################################################" & ControlChars.CrLf)
+            sw.Write(Date.Now & " - " & "Main_Frm_USBprotek-cfg free version" & " - " & ControlChars.CrLf)
+            sw.Write("Informations configuration:" & ControlChars.CrLf)
+            sw.Write("usbS: " & usbS & ControlChars.CrLf)
+            sw.Write("StartOk: " & StartOk & ControlChars.CrLf)
+            sw.Write("------------------------------------------------------------" & ControlChars.CrLf)
+            sw.Write(NotifERROR & ControlChars.CrLf)
+            sw.Write("############################################################" & ControlChars.CrLf)
             sw.WriteLine()
             sw.Close()
         Catch ex As Exception
